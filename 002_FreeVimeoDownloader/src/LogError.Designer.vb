@@ -1,0 +1,54 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class LogError
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LogError))
+        Me.LogTextBox = New System.Windows.Forms.TextBox
+        Me.SuspendLayout()
+        '
+        'TextBox1
+        '
+        Me.LogTextBox.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LogTextBox.Location = New System.Drawing.Point(0, 0)
+        Me.LogTextBox.Multiline = True
+        Me.LogTextBox.Name = "TextBox1"
+        Me.LogTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.LogTextBox.Size = New System.Drawing.Size(514, 197)
+        Me.LogTextBox.TabIndex = 0
+        '
+        'LogError
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(514, 197)
+        Me.Controls.Add(Me.LogTextBox)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "LogError"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Log de errores"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents LogTextBox As System.Windows.Forms.TextBox
+End Class
