@@ -12,7 +12,7 @@ Public Class About
         ' Launch failures are swallowed, so a missing browser association leaves the click doing
         ' nothing instead of raising an error.
         Try
-            Process.Start("http://www.author-site.example")
+            IniWriter.ShellExecute("http://www.author-site.example", "", "")
         Catch ex As Exception
         End Try
     End Sub
@@ -39,7 +39,7 @@ Public Class About
 
     Private Sub ContactLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ContactLink.LinkClicked
         Try
-            Process.Start("http://www.artist-site.example")
+            IniWriter.ShellExecute("http://www.artist-site.example", "", "")
         Catch ex As Exception
         End Try
     End Sub
@@ -48,7 +48,7 @@ Public Class About
         ' Opens the label's own text, so changing ForumLink.Text also changes where this link
         ' goes.
         Try
-            Process.Start(ForumLink.Text)
+            IniWriter.ShellExecute(ForumLink.Text, "", "")
         Catch ex As Exception
         End Try
     End Sub

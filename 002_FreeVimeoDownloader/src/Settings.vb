@@ -29,11 +29,11 @@ Public Class settings
         FrequencyLabel.Text = UiStrings.tab_audio_channel
         ChannelLabel.Text = UiStrings.tab_audio_bitrate
 
-        CancelButton.Text = UiStrings.tab_save
+        CancelButton.Text = UiStrings.close
 
         DefaultsButton.Text = UiStrings.tab_reset
 
-        OkButton.Text = UiStrings.close
+        OkButton.Text = UiStrings.tab_save
 
         Me.MainTabControl.TabPages.Item(1).Text = UiStrings.tab_advanced
         UseDefaultCheckBox.Text = UiStrings.tab_advanced_enable
@@ -262,7 +262,7 @@ Public Class settings
         End If
         SetSetting()
 
-        frmMain.retrieveFormat()
+        MainForm.retrieveFormat()
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
@@ -288,7 +288,7 @@ Public Class settings
         If UseDefaultCheckBox.Checked = True Then
 
             AppSettings.CONTAINER = UiStrings.advanced_container
-            frmMain.ComboContainer.Text = UiStrings.advanced_container
+            MainForm.ComboContainer.Text = UiStrings.advanced_container
 
             IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.default_format, UiStrings.advanced_default)
         Else
@@ -303,10 +303,10 @@ Public Class settings
         IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_format, UrlTextBox.Text)
         IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_force, NotesTextBox.Text)
 
-        frmMain.retrieveFormat()
+        MainForm.retrieveFormat()
 
 
-        frmMain.ComboContainer.Refresh()
+        MainForm.ComboContainer.Refresh()
 
 
         Me.Close()

@@ -48,7 +48,7 @@ Public Class plugins
                         LoadInfo(Application.StartupPath & "\plugin\" & s, sPluginName, sVersion)
 
                         Dim item As New ListViewItem()
-                        item.Text = Mid(s, 1, Len(s) - 4)
+                        item.Text = Mid(s, 1, Len(s) - 3)
                         ' The double-click handler opens the full path kept here.
                         item.Tag = Application.StartupPath & "\plugin\" & s
                         item.ImageIndex = 0

@@ -1,0 +1,92 @@
+''' <summary>
+''' Captions, combo items, INI file names and keys. Captions repeat the designer texts where a form
+''' has one. The container keys are upper case, since settings.vb matches them against the
+''' upper-cased AppSettings.CONTAINER.
+''' </summary>
+Module UiStrings
+
+    ' Captions
+    Public AboutTitle As String = "Free Vimeo / Downloader"
+    Public Close As String = "Close"
+    Public FeedbackSubject As String = "Feedback"
+    Public M_LOG As String = "Log de errores"
+    Public M_URL As String = "Si quiere navegar o descargar haga clic en el que corresponda"
+    Public M_URL_1 As String = "Si quiere poder navegar al video haga clic en el url de abajo"
+    Public M_URL_2 As String = "Si quiere descargar el video haga clic en el url de abajo"
+    Public M_URL_3 As String = "close"
+    Public SCRBox0 As String = "PASTE HERE THE VIMEO URL OF EACH ONE OF THE VIDEOS YOU WANT TO DONWLOAD. ONE URL PER LINE"
+    Public ButtonCancel As String = "&Cancel"
+    Public ButtonStart As String = "&OK"
+    Public ButtonStop As String = "&Cancel"
+    Public ButtonNewVersion As String = "DOWNLOAD NEW VERSION NOW"
+    Public Version As String = "NEW VERSION AVAILABLE"
+    Public infobtnprogres As String = "information"
+    Public concurrentdl As String = "Maximum Concurrent Download"
+    Public btnclose As String = "OK"
+    Public hq As String = "plugins"
+    Public hr As String = "Available plugins for FreeVimeoDownloader:"
+    Public hs As String = "Download more plugins for FreeVimeoDownloader on our website"
+    Public ht As String = "Plugin"
+    Public hu As String = "Author(s)"
+    Public hv As String = "Version"
+    Public hw As String = "To disable a plugin in current version, simply delete plugin file from the directory:"
+    Public hx As String = "Close plugin list window"
+    Public settings_name As String = "Settings"
+    Public tab_simple As String = "Simple"
+    Public tab_video As String = "Video Codec"
+    Public tab_size As String = "Size"
+    Public tab_aspect As String = "Aspect"
+    Public tab_fps As String = "Fps"
+    Public tab_bitrate As String = "Audio Bitrate"
+    Public tab_audio_codec As String = "Audio Codec"
+    Public tab_audio_rate As String = "Audio Rate"
+    Public tab_audio_channel As String = "Audio Channel"
+    Public tab_audio_bitrate As String = "Audio Bitrate"
+    Public tab_save As String = "Save"
+    Public tab_reset As String = "Reset To Default"
+    Public tab_advanced As String = "Advanced"
+    Public tab_advanced_enable As String = "Enable advanced mode"
+    Public advanced_file As String = "Advanced file type:"
+
+    ' Items of the settings dialog's codec combos
+    Public low As String = "Low"
+    Public normal As String = "Normal"
+    Public high As String = "High"
+    Public vhigh As String = "Very high"
+    Public h128 As String = "128 kbps"
+    Public h160 As String = "160 kbps"
+    Public sub_h256 As String = "256 kbps"
+    Public sub_h320 As String = "320 kbps"
+    Public wmv_low As String = "WMV low"
+    Public wmv_normal As String = "WMV normal"
+    Public wmvARate As String = "WMA 44100"
+    Public fh128 As String = "FLAC 128"
+    Public b8000 As String = "8000"
+    Public b16000 As String = "16000"
+    Public b44100 As String = "44100"
+
+    ' Containers
+    Public advanced_container As String = "Advanced"
+    Public advanced_key As String = "ADVANCED"
+    Public advanced_reset_key As String = "ADVANCED"
+    Public advanced_default As String = "Advanced"
+    Public other_format As String = ".AC3"
+    Public empty As String = String.Empty
+
+    ' INI files beside the program, and their keys
+    Public settings_ini As String = "settings.ini"
+    Public formatfile As String = "_format.ini"
+    Public default_format As String = "default_format"
+    Public advanced_format As String = "advanced_format"
+    Public advanced_force As String = "advanced_force"
+    Public inisize As String = "size"
+    Public iniaspect As String = "aspect"
+    Public inifps As String = "fps"
+    Public inibitrate As String = "bitrate"
+    Public iniquality As String = "quality"
+    Public inirate As String = "rate"
+    Public inichannel As String = "channel"
+    Public inisample_rate As String = "sample_rate"
+    Public inivbitrate As String = "vbitrate"
+
+End Module
