@@ -86,7 +86,7 @@ Module IniWriter
     ''' </summary>
     Public Function ShellExecute(ByVal file As String, ByVal parameters As String, ByVal directory As String) As Long
         Try
-            Dim start As New ProcessStartInfo("xdg-open", Chr(34) & file.Replace("", "\").Replace(Chr(34), "" & Chr(34)) & Chr(34))
+            Dim start As New ProcessStartInfo("xdg-open", Chr(34) & file.Replace("\", "\\").Replace(Chr(34), "\" & Chr(34)) & Chr(34))
             start.UseShellExecute = False
             Process.Start(start)
             Return 33
