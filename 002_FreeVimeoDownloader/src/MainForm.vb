@@ -12,6 +12,11 @@ Public Class MainForm
     Friend ReadOnly ConverterLog As New FFmpegLog
 
     ''' <summary>
+    ''' Held while a download takes the name of its output file.
+    ''' </summary>
+    Private ReadOnly outputNames As New Object
+
+    ''' <summary>
     ''' Loads what the screens saved: the data folder, PAram's values and settings.vb's format.
     ''' </summary>
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -59,11 +64,15 @@ Public Class MainForm
 
 #Region "Menu"
 
+    Private Sub ShowScreen(ByVal screen As Form)
+        Using screen
+            screen.ShowDialog(Me)
+        End Using
+    End Sub
+
     Private Sub AddUrlMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddUrlMenuItem.Click
         DownloadHelpers.PendingFiles = Nothing
-        Using dialog As New ManualURL
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New ManualURL)
         AddDownloads()
     End Sub
 
@@ -73,9 +82,7 @@ Public Class MainForm
     End Sub
 
     Private Sub ErrorLogMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ErrorLogMenuItem.Click
-        Using dialog As New LogError
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New LogError)
     End Sub
 
     Private Sub ConverterLogMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConverterLogMenuItem.Click
@@ -83,33 +90,23 @@ Public Class MainForm
     End Sub
 
     Private Sub SettingsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click
-        Using dialog As New settings
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New settings)
     End Sub
 
     Private Sub ParametersMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParametersMenuItem.Click
-        Using dialog As New PAram
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New PAram)
     End Sub
 
     Private Sub PluginsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PluginsMenuItem.Click
-        Using dialog As New plugins
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New plugins)
     End Sub
 
     Private Sub NewVersionMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewVersionMenuItem.Click
-        Using dialog As New NewVersion
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New NewVersion)
     End Sub
 
     Private Sub AboutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
-        Using dialog As New About
-            dialog.ShowDialog(Me)
-        End Using
+        ShowScreen(New About)
     End Sub
 
 #End Region
@@ -190,7 +187,7 @@ Public Class MainForm
         record.myConverter.SourceUrl = link
         record.myConverter.FileTitle = title
         ' The name is taken at once, so that a download running beside this one can't take it too.
-        SyncLock ConverterLog
+        SyncLock outputNames
             record.myConverter.OutputPath = DownloadHelpers.GetUniqueFileName(DownloadHelpers.DataFolder & DownloadHelpers.RemoveInvalidFileNameChars(DownloadHelpers.ApplyReplacements(title)) & extension)
             IO.File.Create(record.myConverter.OutputPath).Dispose()
         End SyncLock
