@@ -15,29 +15,63 @@ Public Class DownloadTests
     End Function
 
     ''' <summary>
-    ''' Enters urls in ManualURL as a user would and waits until every row has ended.
+    ''' Enters urls in ManualURL as a user would.
     ''' </summary>
-    Private Shared Function Download(ByVal urls As String) As MainForm
+    Private Shared Function AddUrls(ByVal urls As String) As MainForm
         Dim window As MainForm = ShowMainForm()
         WithDialog(Of ManualURL)(Sub() window.AddUrlMenuItem.PerformClick(),
             Sub(dialog)
                 dialog.UrlTextBox.Text = urls
                 dialog.OkButton.PerformClick()
             End Sub)
+        Return window
+    End Function
+
+    Private Shared Function Status(ByVal window As MainForm) As String()
+        Return window.DownloadList.Items.Cast(Of ListViewItem)().Select(Function(row) row.SubItems(2).Text).ToArray()
+    End Function
+
+    Private Shared Function WaitUntilEnded(ByVal window As MainForm) As MainForm
         Dim deadline As Date = Now.AddSeconds(60)
-        Do While window.DownloadList.Items.Cast(Of ListViewItem)().Any(Function(row) row.SubItems(2).Text <> "Done" AndAlso row.SubItems(2).Text <> "Failed") AndAlso Now < deadline
+        Do While Status(window).Any(Function(text) text <> "Done" AndAlso text <> "Failed") AndAlso Now < deadline
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
         Return window
     End Function
 
+    Private Shared Function Download(ByVal urls As String) As MainForm
+        Return WaitUntilEnded(AddUrls(urls))
+    End Function
+
+    <Fact>
+    Public Sub CancelAddsNothingAndDownloadsPastTheLimitWait()
+        IniWriter.WriteKeyValue("reg_append", "MaxCurrentDownload", "1")
+        Using window As MainForm = ShowMainForm()
+            WithDialog(Of ManualURL)(Sub() window.AddUrlMenuItem.PerformClick(), Sub(dialog) dialog.CancelButton.PerformClick())
+            Assert.Empty(Status(window))
+        End Using
+        Using window As MainForm = AddUrls("test:" & Clip & vbLf & "test:" & OtherClip)
+            Assert.Equal({"Searching", "Waiting"}, Status(window))
+            Assert.Equal({"Done", "Done"}, Status(WaitUntilEnded(window)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShowInfoShowsThePageAndItsVideoLink()
+        IniWriter.WriteKeyValue("reg_append", "ShowInfo", "1")
+        Using window As MainForm = Download("test:" & Clip)
+            Dim info As infoURL = Application.OpenForms.OfType(Of infoURL)().Single()
+            Assert.Equal("test:" & Clip, info.UrlTextBox.Text)
+            Assert.Equal(Clip, info.VideoTextBox.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub UrlsBecomeConvertedFilesInTheDataFolder()
         IniWriter.setSetIni(".MP4" & UiStrings.formatfile, UiStrings.iniaspect, "320x240")
         Using window As MainForm = Download("test:" & Clip & vbLf & vbLf & "test:" & OtherClip)
-            Assert.Equal(2, window.DownloadList.Items.Count)
-            Assert.All(window.DownloadList.Items.Cast(Of ListViewItem)(), Sub(row) Assert.Equal("Done", row.SubItems(2).Text))
+            Assert.Equal({"Done", "Done"}, Status(window))
             Assert.StartsWith("100%", window.DownloadList.Items(0).SubItems(1).Text)
             Assert.Equal(2, Directory.GetFiles(DataFolder, "*.mp4").Length)
             Assert.Contains("320x240", window.ConverterLog.LogTextBox.Text)
@@ -47,7 +81,7 @@ Public Class DownloadTests
     <Fact>
     Public Sub UrlsWithoutLinkOrWhoseConverterFailsGoToTheErrorLog()
         Using window As MainForm = Download("elsewhere:video" & vbLf & "test:" & Path.Combine(DataFolder, "missing.mp4"))
-            Assert.All(window.DownloadList.Items.Cast(Of ListViewItem)(), Sub(row) Assert.Equal("Failed", row.SubItems(2).Text))
+            Assert.Equal({"Failed", "Failed"}, Status(window))
             WithDialog(Of LogError)(Sub() window.ErrorLogMenuItem.PerformClick(),
                 Sub(dialog)
                     Assert.Contains("elsewhere:video", dialog.LogTextBox.Text)

@@ -126,7 +126,7 @@ Public Class MainForm
                 Next
             End If
         Next
-        StartWaiting()
+        If DownloadHelpers.Entries IsNot Nothing Then StartWaiting()
     End Sub
 
     Private Sub AddDownload(ByVal url As String)
