@@ -95,9 +95,11 @@ Public Class DownloadTests
     Public Sub AdvancedModeFillsTheTemplate()
         IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.default_format, UiStrings.advanced_default)
         IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_format, "mkv")
+        IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_force, "-i [URL] -c copy [OUTPUT_FILE]")
         Using window As MainForm = Download("test:" & Clip)
             Assert.Equal("Done", window.DownloadList.Items(0).SubItems(2).Text)
             Assert.Single(Directory.GetFiles(DataFolder, "*.mkv"))
+            Assert.Contains("(copy)", window.ConverterLog.LogTextBox.Text)
         End Using
     End Sub
 
