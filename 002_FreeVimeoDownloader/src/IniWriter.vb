@@ -54,9 +54,17 @@ Module IniWriter
         Return -1
     End Function
 
+    ''' <summary>
+    ''' The file's lines; none when it is missing.
+    ''' </summary>
+    Private Function IniLines(ByVal file As String) As List(Of String)
+        Dim lines As New List(Of String)
+        If System.IO.File.Exists(IniPath(file)) Then lines.AddRange(System.IO.File.ReadAllLines(IniPath(file)))
+        Return lines
+    End Function
+
     Private Function ReadIni(ByVal file As String, ByVal section As String, ByVal key As String, ByVal defaultValue As String) As String
-        If Not System.IO.File.Exists(IniPath(file)) Then Return defaultValue
-        Dim lines As New List(Of String)(System.IO.File.ReadAllLines(IniPath(file)))
+        Dim lines As List(Of String) = IniLines(file)
         Dim sectionEnd As Integer
         Dim index As Integer = FindKey(lines, section, key, sectionEnd)
         If index < 0 Then Return defaultValue
@@ -64,8 +72,7 @@ Module IniWriter
     End Function
 
     Private Sub WriteIni(ByVal file As String, ByVal section As String, ByVal key As String, ByVal value As String)
-        Dim lines As New List(Of String)
-        If System.IO.File.Exists(IniPath(file)) Then lines.AddRange(System.IO.File.ReadAllLines(IniPath(file)))
+        Dim lines As List(Of String) = IniLines(file)
         Dim sectionEnd As Integer
         Dim index As Integer = FindKey(lines, section, key, sectionEnd)
         If index >= 0 Then
