@@ -88,6 +88,7 @@ Public Class DownloadTests
                     Assert.Contains("missing.mp4", dialog.LogTextBox.Text)
                     dialog.Close()
                 End Sub)
+            Assert.Empty(Directory.GetFiles(DataFolder))
         End Using
     End Sub
 

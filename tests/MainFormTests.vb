@@ -56,4 +56,23 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DoubleClickOnAPluginOpensItsFile()
+        Dim opened As String = IO.Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", opened)
+        Using dialog As New plugins
+            dialog.Show()
+            dialog.ListView1.Items.Cast(Of ListViewItem)().Single(Function(row) row.Text = "TestSite").Selected = True
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.ListView1, {EventArgs.Empty})
+        End Using
+        Dim deadline As Date = Now.AddSeconds(10)
+        Do While IO.File.ReadAllText(opened) = String.Empty AndAlso Now < deadline
+            Threading.Thread.Sleep(20)
+        Loop
+        Dim path As String = IO.File.ReadAllLines(opened).Single()
+        ' Mono maps backslashes for its own calls alone, so the opener must get none.
+        Assert.EndsWith("/plugin/TestSite.vb", path)
+        Assert.True(IO.File.Exists(path), path)
+    End Sub
+
 End Class

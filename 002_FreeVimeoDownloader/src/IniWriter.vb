@@ -89,11 +89,12 @@ Module IniWriter
     ''' <summary>
     ''' Hands file to the system's opener, xdg-open, which takes no parameters or folder. Like the
     ''' shell's own call, it returns a value above 32 when the opener started and 0 when it could not.
-    ''' The quoted argument escapes its backslashes and quotes, as Mono parses it like a shell.
+    ''' Backslashes become the system's directory separator, so that the opener gets a path that exists
+    ''' here; quotes are escaped, as Mono parses the argument like a shell.
     ''' </summary>
     Public Function ShellExecute(ByVal file As String, ByVal parameters As String, ByVal directory As String) As Long
         Try
-            Dim start As New ProcessStartInfo("xdg-open", Chr(34) & file.Replace("\", "\\").Replace(Chr(34), "\" & Chr(34)) & Chr(34))
+            Dim start As New ProcessStartInfo("xdg-open", Chr(34) & file.Replace("\"c, Path.DirectorySeparatorChar).Replace(Chr(34), "\" & Chr(34)) & Chr(34))
             start.UseShellExecute = False
             Process.Start(start)
             Return 33

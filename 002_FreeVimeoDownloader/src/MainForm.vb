@@ -194,7 +194,14 @@ Public Class MainForm
         record.myConverter.Start(
             Sub() BeginInvoke(New MethodInvoker(Sub() Finish(record, True))),
             Sub(current As Integer, maximum As Integer, bytes As Long) BeginInvoke(New MethodInvoker(Sub() ShowProgress(record, current, maximum, bytes))),
-            Sub() BeginInvoke(New MethodInvoker(Sub() Finish(record, False))))
+            Sub()
+                ' A failed download gives back the name it took, unless the converter wrote to it.
+                SyncLock outputNames
+                    Dim output As New IO.FileInfo(record.myConverter.OutputPath)
+                    If output.Exists AndAlso output.Length = 0 Then output.Delete()
+                End SyncLock
+                BeginInvoke(New MethodInvoker(Sub() Finish(record, False)))
+            End Sub)
     End Sub
 
     Private Sub ShowProgress(ByVal record As DataRecord, ByVal current As Integer, ByVal maximum As Integer, ByVal bytes As Long)
