@@ -20,7 +20,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub ChoosingAContainerLoadsItsChoices()
-        IniWriter.setSetIni(".WMV" & UiStrings.formatfile, UiStrings.inifps, "16:9")
+        IniWriter.setSetIni(".WMV" & UiStrings.formatfile, UiStrings.iniaspect, "16:9")
         Using window As MainForm = ShowMainForm()
             window.ComboContainer.Text = ".WMV"
             Assert.Equal(".WMV", AppSettings.CONTAINER)

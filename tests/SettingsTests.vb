@@ -38,7 +38,29 @@ Public Class SettingsTests
         Assert.False(File.Exists(saved))
 
         SaveSettings("1920x1080")
-        Assert.Equal("1920x1080", IniWriter.getSetIni(".MP4" & UiStrings.formatfile, UiStrings.iniaspect, ""))
+        Assert.Equal("1920x1080", IniWriter.getSetIni(".MP4" & UiStrings.formatfile, UiStrings.inisize, ""))
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesEachChoiceUnderItsOwnKeyAndSkipsAnAudioBitrateThatIsNoNumber()
+        Using dialog As New settings
+            dialog.Show()
+            dialog.AspectCombo.Text = "4:3"
+            dialog.FpsCombo.Text = "30"
+            dialog.FrequencyCombo.Text = "48000"
+            dialog.ChannelCombo.Text = "1"
+            dialog.ABitrateCombo.SelectedIndex = -1
+            dialog.Controls.OfType(Of Button)().First(Function(button) button.Text = UiStrings.tab_save).PerformClick()
+            Assert.False(dialog.Visible)
+        End Using
+        Dim saved As String = ".MP4" & UiStrings.formatfile
+        Assert.Equal("640x360", IniWriter.getSetIni(saved, UiStrings.inisize, ""))
+        Assert.Equal("4:3", IniWriter.getSetIni(saved, UiStrings.iniaspect, ""))
+        Assert.Equal("30", IniWriter.getSetIni(saved, UiStrings.inifps, ""))
+        Assert.Equal("48000", IniWriter.getSetIni(saved, UiStrings.inisample_rate, ""))
+        Assert.Equal("1", IniWriter.getSetIni(saved, UiStrings.inichannel, ""))
+        Assert.Equal("none", IniWriter.getSetIni(saved, UiStrings.inivbitrate, "none"))
+        Assert.Equal("128", AppSettings.ABITRATE)
     End Sub
 
     <Fact>

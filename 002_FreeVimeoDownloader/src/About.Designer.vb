@@ -139,7 +139,7 @@ Partial Class About
         Me.ForumLink.Size = New System.Drawing.Size(244, 13)
         Me.ForumLink.TabIndex = 39
         Me.ForumLink.TabStop = True
-        Me.ForumLink.Text = "http://www.alfasp.com" & Global.Microsoft.VisualBasic.ChrW(39) & ""
+        Me.ForumLink.Text = "http://www.alfasp.com"
         '
         'IconPictureBox
         '

@@ -140,6 +140,7 @@ Module DownloadHelpers
 
                 Loop
 
+                InternetCloseHandle(hSession)
                 InternetCloseHandle(hINet)
 
                 Return (allContent)
@@ -153,6 +154,10 @@ Module DownloadHelpers
 Errore:
 
         FetchUrlText = Nothing
+
+        If hSession <> 0 Then
+            InternetCloseHandle(hSession)
+        End If
 
         If hINet <> 0 Then
             InternetCloseHandle(hINet)
@@ -306,7 +311,7 @@ Inizio:
 
         Dim len_string As Integer = Len(s)
 
-        For i As Integer = 1 To len_string - 6
+        For i As Integer = 1 To len_string - 4
 
             ' The 5-character window is tried before the 6-character one at the same position. A
             ' 5-character key that is the start of a 6-character key therefore wins.

@@ -51,14 +51,14 @@ Public Class MainForm
         If setDefaults IsNot Nothing Then setDefaults.Invoke(Nothing, Nothing)
 
         Dim file As String = AppSettings.CONTAINER + UiStrings.formatfile
-        AppSettings.AUDIO_ANALOG = IniWriter.getSetIni(file, UiStrings.inisize, AppSettings.AUDIO_ANALOG)
-        AppSettings.SIZE = IniWriter.getSetIni(file, UiStrings.iniaspect, AppSettings.SIZE)
-        AppSettings.ASPECT = IniWriter.getSetIni(file, UiStrings.inifps, AppSettings.ASPECT)
-        AppSettings.FPS = IniWriter.getSetIni(file, UiStrings.inibitrate, AppSettings.FPS)
+        AppSettings.AUDIO_ANALOG = IniWriter.getSetIni(file, UiStrings.inibitrate, AppSettings.AUDIO_ANALOG)
+        AppSettings.SIZE = IniWriter.getSetIni(file, UiStrings.inisize, AppSettings.SIZE)
+        AppSettings.ASPECT = IniWriter.getSetIni(file, UiStrings.iniaspect, AppSettings.ASPECT)
+        AppSettings.FPS = IniWriter.getSetIni(file, UiStrings.inifps, AppSettings.FPS)
         AppSettings.QUALITY = CInt(IniWriter.getSetIni(file, UiStrings.iniquality, AppSettings.QUALITY.ToString))
         AppSettings.ACODEC = IniWriter.getSetIni(file, UiStrings.inirate, AppSettings.ACODEC)
-        AppSettings.sample_rate = IniWriter.getSetIni(file, UiStrings.inichannel, AppSettings.sample_rate)
-        AppSettings.CHANNEL = IniWriter.getSetIni(file, UiStrings.inisample_rate, AppSettings.CHANNEL)
+        AppSettings.sample_rate = IniWriter.getSetIni(file, UiStrings.inisample_rate, AppSettings.sample_rate)
+        AppSettings.CHANNEL = IniWriter.getSetIni(file, UiStrings.inichannel, AppSettings.CHANNEL)
         AppSettings.ABITRATE = IniWriter.getSetIni(file, UiStrings.inivbitrate, AppSettings.ABITRATE)
     End Sub
 

@@ -13,7 +13,7 @@ Public Class ManualURL
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' Empty text keeps the dialog open and leaves PendingFiles unchanged.
         If UrlTextBox.Text <> String.Empty Then
-            DownloadHelpers.PendingFiles = Split(UrlTextBox.Text, vbCr)
+            DownloadHelpers.PendingFiles = Split(UrlTextBox.Text, vbCrLf)
             Me.Close()
         End If
 

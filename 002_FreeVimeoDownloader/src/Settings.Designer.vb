@@ -171,7 +171,7 @@ Partial Class settings
         Me.SliderLabel.Name = "SliderLabel"
         Me.SliderLabel.Size = New System.Drawing.Size(71, 16)
         Me.SliderLabel.TabIndex = 51
-        Me.SliderLabel.Text = "Audio Bitrate"
+        Me.SliderLabel.Text = "Video Bitrate"
         '
         'FpsCombo
         '

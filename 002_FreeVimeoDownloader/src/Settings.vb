@@ -269,19 +269,19 @@ Public Class settings
 
         ' Every per-format value goes to a file named CONTAINER + formatfile, so each container
         ' keeps its own saved choices.
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inisize, VCodecCombo.Text)
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.iniaspect, SizeCombo.Text)
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inifps, AspectCombo.Text)
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inibitrate, FpsCombo.Text)
+        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inisize, SizeCombo.Text)
+        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.iniaspect, AspectCombo.Text)
+        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inifps, FpsCombo.Text)
+        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inibitrate, VCodecCombo.Text)
         ' Str puts a leading space on non-negative numbers and Trim removes it, e.g. Str(650) = "
         ' 650" becomes "650".
         IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.iniquality, Trim(Str(BitrateTrackBar.Value)))
         IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inirate, AudioCodecCombo.Text)
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inichannel, FrequencyCombo.Text)
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inisample_rate, ChannelCombo.Text)
-        ' Str converts the text to a number first, so empty or non-numeric text throws here. The
-        ' writes above will already have been saved.
-        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inivbitrate, Trim(Str(ABitrateCombo.Text)))
+        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inichannel, ChannelCombo.Text)
+        IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inisample_rate, FrequencyCombo.Text)
+        ' Str converts the text to a number first, so the audio bitrate is written only when the
+        ' text is one; with no selection the saved value stays.
+        If IsNumeric(ABitrateCombo.Text) Then IniWriter.setSetIni(AppSettings.CONTAINER + UiStrings.formatfile, UiStrings.inivbitrate, Trim(Str(ABitrateCombo.Text)))
 
         ' CONTAINER changes only after the per-format writes, so those went to the file of the
         ' container that was active before.

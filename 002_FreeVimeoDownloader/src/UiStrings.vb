@@ -8,7 +8,6 @@ Module UiStrings
     ' Captions
     Public AboutTitle As String = "Free Vimeo / Downloader"
     Public Close As String = "Close"
-    Public FeedbackSubject As String = "Feedback"
     Public M_LOG As String = "Log de errores"
     Public M_URL As String = "Si quiere navegar o descargar haga clic en el que corresponda"
     Public M_URL_1 As String = "Si quiere poder navegar al video haga clic en el url de abajo"
@@ -37,7 +36,7 @@ Module UiStrings
     Public tab_size As String = "Size"
     Public tab_aspect As String = "Aspect"
     Public tab_fps As String = "Fps"
-    Public tab_bitrate As String = "Audio Bitrate"
+    Public tab_bitrate As String = "Video Bitrate"
     Public tab_audio_codec As String = "Audio Codec"
     Public tab_audio_rate As String = "Audio Rate"
     Public tab_audio_channel As String = "Audio Channel"
