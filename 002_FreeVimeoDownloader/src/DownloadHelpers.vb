@@ -316,12 +316,12 @@ Inizio:
             ' The 5-character window is tried before the 6-character one at the same position. A
             ' 5-character key that is the start of a 6-character key therefore wins.
             If Not LookupCodeName(Strings.Mid(s, i, 5)) = String.Empty Then
-                s = TextReplacer.iz(s, Strings.Mid(s, i, 5), LookupCodeName(Strings.Mid(s, i, 5)))
+                s = Replace(s, Strings.Mid(s, i, 5), LookupCodeName(Strings.Mid(s, i, 5)))
                 GoTo Inizio
             End If
 
             If Not LookupCodeName(Strings.Mid(s, i, 6)) = String.Empty Then
-                s = TextReplacer.iz(s, Strings.Mid(s, i, 6), LookupCodeName(Strings.Mid(s, i, 6)))
+                s = Replace(s, Strings.Mid(s, i, 6), LookupCodeName(Strings.Mid(s, i, 6)))
                 GoTo Inizio
             End If
 
@@ -743,7 +743,7 @@ Inizio:
     ''' </summary>
     Public Sub InitializeDataFolder()
 
-        DataFolder = SettingsFile.fr(StringDecoder.js(-702819021), StringDecoder.js(-702819010), String.Empty)
+        DataFolder = IniWriter.ReadValue(StringDecoder.js(-702819021), StringDecoder.js(-702819010), String.Empty)
 
         ' The empty check must come first, since DirectoryExists would throw on an empty path.
         If DataFolder.Length = 0 Then

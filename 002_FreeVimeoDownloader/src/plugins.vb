@@ -24,8 +24,8 @@ Public Class plugins
             ' Tags match only at the very start of a line and ignore case. If a tag appears on
             ' several lines, the last one wins. With no tag, the ByRef value passed in stays as it
             ' was.
-            If Mid(sCurrentLine, 1, 8).ToLower = "[author]" Then author = TextReplacer.iz(sCurrentLine, "[author]", String.Empty)
-            If Mid(sCurrentLine, 1, 9).ToLower = "[version]" Then version = TextReplacer.iz(sCurrentLine, "[version]", String.Empty)
+            If Mid(sCurrentLine, 1, 8).ToLower = "[author]" Then author = Replace(sCurrentLine, "[author]", String.Empty)
+            If Mid(sCurrentLine, 1, 9).ToLower = "[version]" Then version = Replace(sCurrentLine, "[version]", String.Empty)
             nLine += 1
         End While
         sr.Close()
