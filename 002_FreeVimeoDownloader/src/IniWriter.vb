@@ -107,7 +107,7 @@ Module IniWriter
         Return ShellExecute(file, parameters, directory)
     End Function
 
-    Public Function uc(ByVal file As String, ByVal directory As String, ByVal parameters As String) As Long
+    Public Function OpenInFolder(ByVal file As String, ByVal directory As String, ByVal parameters As String) As Long
         Return ShellExecute(file, parameters, directory)
     End Function
 

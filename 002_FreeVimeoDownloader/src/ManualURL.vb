@@ -21,7 +21,7 @@ Public Class ManualURL
 
     Private Sub ManualURL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         UrlTextBox.Text = String.Empty
-        PromptLabel.Text = UiStrings.SCRBox0
+        PromptLabel.Text = UiStrings.UrlPrompt
         CancelButton.Text = UiStrings.ButtonCancel
         OkButton.Text = UiStrings.ButtonStart
     End Sub

@@ -71,14 +71,14 @@ Public Class plugins
     End Sub
 
     Private Sub plugins_Translate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = UiStrings.hq
-        Label1.Text = UiStrings.hr
-        Label3.Text = UiStrings.hs
-        ListView1.Columns(0).Text = UiStrings.ht
-        ListView1.Columns(1).Text = UiStrings.hu
-        ListView1.Columns(2).Text = UiStrings.hv
-        Label2.Text = UiStrings.hw
-        Button1.Text = UiStrings.hx
+        Me.Text = UiStrings.PluginsTitle
+        Label1.Text = UiStrings.PluginsIntro
+        Label3.Text = UiStrings.PluginsWebsite
+        ListView1.Columns(0).Text = UiStrings.PluginColumn
+        ListView1.Columns(1).Text = UiStrings.AuthorColumn
+        ListView1.Columns(2).Text = UiStrings.VersionColumn
+        Label2.Text = UiStrings.PluginsFolderNote
+        Button1.Text = UiStrings.PluginsClose
         ' The list is cleared first so that loading again does not add duplicate rows.
         ListView1.Items.Clear()
         LoadPlugin()
@@ -88,10 +88,10 @@ Public Class plugins
         If ListView1.SelectedItems Is Nothing Then Exit Sub
         ' MultiSelect is off, so index 0 is the only selected row.
         If ListView1.SelectedItems.Count = 0 Then Exit Sub
-        Dim l As Long = IniWriter.uc(CStr(ListView1.SelectedItems(0).Tag), Application.StartupPath & "\plugin\", String.Empty)
+        Dim l As Long = IniWriter.OpenInFolder(CStr(ListView1.SelectedItems(0).Tag), Application.StartupPath & "\plugin\", String.Empty)
     End Sub
 
     Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
-        Dim l As Long = IniWriter.uc(Application.StartupPath & "\plugin\", Application.StartupPath & "\plugin\", String.Empty)
+        Dim l As Long = IniWriter.OpenInFolder(Application.StartupPath & "\plugin\", Application.StartupPath & "\plugin\", String.Empty)
     End Sub
 End Class
