@@ -71,7 +71,7 @@ Public Class DownloadTests
     Public Sub UrlsBecomeConvertedFilesInTheDataFolder()
         IniWriter.setSetIni(".MP4" & UiStrings.formatfile, UiStrings.inisize, "320x240")
         Using window As MainForm = Download("test:" & Clip & vbCrLf & vbCrLf & "test:" & OtherClip)
-            Assert.Equal({"test:" & Clip, "", "test:" & OtherClip}, DownloadHelpers.PendingFiles)
+            Assert.Equal({"test:" & Clip, "", "test:" & OtherClip}, DownloadHelpers.PendingUrls)
             Assert.Equal({"Done", "Done"}, Status(window))
             Assert.StartsWith("100%", window.DownloadList.Items(0).SubItems(1).Text)
             Assert.Equal(2, Directory.GetFiles(DataFolder, "*.mp4").Length)

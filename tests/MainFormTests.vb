@@ -12,9 +12,9 @@ Public Class MainFormTests
             Assert.Equal(UiStrings.advanced_container, window.ComboContainer.Text)
             Assert.Equal("mkv", AppSettings.ADVANCED_FORMAT)
             Assert.Equal("-i [URL] [OUTPUT_FILE]", AppSettings.AD_CODEC)
-            Assert.Equal(7, DownloadHelpers.MaxAttempts)
+            Assert.Equal(7, DownloadHelpers.MaxDownloads)
             Assert.Equal(DataFolder, DownloadHelpers.DataFolder.Substring(0, DataFolder.Length))
-            Assert.Empty(DownloadHelpers.FileNames.Skip(1))
+            Assert.Empty(DownloadHelpers.FailedUrls.Skip(1))
         End Using
     End Sub
 
@@ -36,9 +36,9 @@ Public Class MainFormTests
             dialog.maxdownload.Text = "5"
             dialog.cbInformation.Checked = True
         End Using
-        DownloadHelpers.MaxAttempts = 2
+        DownloadHelpers.MaxDownloads = 2
         ShowMainForm().Dispose()
-        Assert.Equal(5, DownloadHelpers.MaxAttempts)
+        Assert.Equal(5, DownloadHelpers.MaxDownloads)
         Using dialog As New PAram
             dialog.Show()
             Assert.Equal("5", dialog.maxdownload.Text)

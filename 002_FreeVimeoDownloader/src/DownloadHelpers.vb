@@ -10,8 +10,8 @@ Module DownloadHelpers
     Public MaxLength As Long = 250
     Public TimeoutSeconds As Long = 15
     Public ProgressBytes As Long = 0
-    Public MaxAttempts As Integer = 2
-    Public StartIndex As Integer = 1
+    Public MaxDownloads As Integer = 2
+    Public MaxConversions As Integer = 1
 
 #End Region
 
@@ -22,8 +22,8 @@ Module DownloadHelpers
     ''' </summary>
     Public DataFolder As String
     Public Entries() As DataRecord
-    Public PendingFiles() As String
-    Public FileNames() As String
+    Public PendingUrls() As String
+    Public FailedUrls() As String
     Public OwnerWindow As MainForm
 
 #End Region

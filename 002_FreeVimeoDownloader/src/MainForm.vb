@@ -22,9 +22,9 @@ Public Class MainForm
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DownloadHelpers.OwnerWindow = Me
         DownloadHelpers.InitializeDataFolder()
-        DownloadHelpers.FileNames = New String(0) {}
-        DownloadHelpers.MaxAttempts = Val(IniWriter.ReadValue("reg_append", "MaxCurrentDownload", DownloadHelpers.MaxAttempts.ToString))
-        DownloadHelpers.StartIndex = Val(IniWriter.ReadValue("reg_append", "MaxCurrentConvert", DownloadHelpers.StartIndex.ToString))
+        DownloadHelpers.FailedUrls = New String(0) {}
+        DownloadHelpers.MaxDownloads = Val(IniWriter.ReadValue("reg_append", "MaxCurrentDownload", DownloadHelpers.MaxDownloads.ToString))
+        DownloadHelpers.MaxConversions = Val(IniWriter.ReadValue("reg_append", "MaxCurrentConvert", DownloadHelpers.MaxConversions.ToString))
 
         ' settings.vb saves the advanced container here, or empty to keep the default container.
         Dim format As String = IniWriter.getSetIni(UiStrings.settings_ini, UiStrings.default_format, UiStrings.empty)
@@ -71,7 +71,7 @@ Public Class MainForm
     End Sub
 
     Private Sub AddUrlMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddUrlMenuItem.Click
-        DownloadHelpers.PendingFiles = Nothing
+        DownloadHelpers.PendingUrls = Nothing
         ShowScreen(New ManualURL)
         AddDownloads()
     End Sub
@@ -114,12 +114,12 @@ Public Class MainForm
 #Region "Downloads"
 
     ''' <summary>
-    ''' Turns every non-empty line of what ManualURL left in PendingFiles into a download. Cancel
+    ''' Turns every non-empty line of what ManualURL left in PendingUrls into a download. Cancel
     ''' leaves one Nothing, and one entry may hold several lines.
     ''' </summary>
     Private Sub AddDownloads()
-        If DownloadHelpers.PendingFiles Is Nothing Then Exit Sub
-        For Each entry As String In DownloadHelpers.PendingFiles
+        If DownloadHelpers.PendingUrls Is Nothing Then Exit Sub
+        For Each entry As String In DownloadHelpers.PendingUrls
             If entry IsNot Nothing Then
                 For Each line As String In entry.Split(New Char() {ControlChars.Cr, ControlChars.Lf})
                     If line.Trim <> String.Empty Then AddDownload(line.Trim)
@@ -143,7 +143,7 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Starts waiting downloads while fewer than MaxAttempts run. FlagOne marks a started download,
+    ''' Starts waiting downloads while fewer than MaxDownloads run. FlagOne marks a started download,
     ''' FlagTwo an ended one.
     ''' </summary>
     Private Sub StartWaiting()
@@ -152,7 +152,7 @@ Public Class MainForm
             If record.FlagOne And Not record.FlagTwo Then running += 1
         Next
         For Each record As DataRecord In DownloadHelpers.Entries
-            If running >= DownloadHelpers.MaxAttempts Then Exit For
+            If running >= DownloadHelpers.MaxDownloads Then Exit For
             If Not record.FlagOne Then
                 record.FlagOne = True
                 running += 1
@@ -212,7 +212,7 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Ends a download; a failed one goes into FileNames, which LogError lists.
+    ''' Ends a download; a failed one goes into FailedUrls, which LogError lists.
     ''' </summary>
     Private Sub Finish(ByVal record As DataRecord, ByVal completed As Boolean)
         record.FlagTwo = True
@@ -220,8 +220,8 @@ Public Class MainForm
             DownloadList.Items(record.Ordinal).SubItems(2).Text = "Done"
         Else
             DownloadList.Items(record.Ordinal).SubItems(2).Text = "Failed"
-            ReDim Preserve DownloadHelpers.FileNames(DownloadHelpers.FileNames.Length)
-            DownloadHelpers.FileNames(DownloadHelpers.FileNames.Length - 1) = record.PrimaryText
+            ReDim Preserve DownloadHelpers.FailedUrls(DownloadHelpers.FailedUrls.Length)
+            DownloadHelpers.FailedUrls(DownloadHelpers.FailedUrls.Length - 1) = record.PrimaryText
         End If
         StartWaiting()
     End Sub

@@ -6,14 +6,14 @@ Public Class ManualURL
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         ' Cancel stores a one-element array whose only entry is Nothing, not an empty array, so
         ' callers see Length 1.
-        DownloadHelpers.PendingFiles = New String(0) {}
+        DownloadHelpers.PendingUrls = New String(0) {}
         Me.Close()
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        ' Empty text keeps the dialog open and leaves PendingFiles unchanged.
+        ' Empty text keeps the dialog open and leaves PendingUrls unchanged.
         If UrlTextBox.Text <> String.Empty Then
-            DownloadHelpers.PendingFiles = Split(UrlTextBox.Text, vbCrLf)
+            DownloadHelpers.PendingUrls = Split(UrlTextBox.Text, vbCrLf)
             Me.Close()
         End If
 

@@ -15,8 +15,8 @@ Public Class PAram
     Private Sub PAram_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting Text on a drop-down list selects the matching item, which raises
         ' SelectedIndexChanged and writes the value straight back to the settings file.
-        maxdownload.Text = DownloadHelpers.MaxAttempts
-        maxconvert.Text = DownloadHelpers.StartIndex
+        maxdownload.Text = DownloadHelpers.MaxDownloads
+        maxconvert.Text = DownloadHelpers.MaxConversions
         ' Stores "0" when ShowInfo is absent, so the key always exists after the first load.
         If IniWriter.ReadValue("reg_append", "ShowInfo", String.Empty) = String.Empty Then
             IniWriter.WriteKeyValue("reg_append", "ShowInfo", "0")
@@ -35,8 +35,8 @@ Public Class PAram
     Private Sub maxdownload_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles maxdownload.SelectedIndexChanged
         ' Val yields 0 for text without a leading number, so the value stays within the listed 0
         ' to 19.
-        DownloadHelpers.MaxAttempts = Val(maxdownload.Text)
-        IniWriter.WriteKeyValue("reg_append", "MaxCurrentDownload", DownloadHelpers.MaxAttempts.ToString.Trim)
+        DownloadHelpers.MaxDownloads = Val(maxdownload.Text)
+        IniWriter.WriteKeyValue("reg_append", "MaxCurrentDownload", DownloadHelpers.MaxDownloads.ToString.Trim)
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
@@ -44,8 +44,8 @@ Public Class PAram
     End Sub
 
     Private Sub maxconvert_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles maxconvert.SelectedIndexChanged
-        DownloadHelpers.StartIndex = Val(maxconvert.Text)
-        IniWriter.WriteKeyValue("reg_append", "MaxCurrentConvert", DownloadHelpers.StartIndex.ToString.Trim)
+        DownloadHelpers.MaxConversions = Val(maxconvert.Text)
+        IniWriter.WriteKeyValue("reg_append", "MaxCurrentConvert", DownloadHelpers.MaxConversions.ToString.Trim)
     End Sub
 
     Private Sub cbInformation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbInformation.CheckedChanged
