@@ -3,7 +3,7 @@ Imports System.Text.Encoding
 Imports Interfaces
 
 Public NotInheritable Class DataRecord
-    Public PrimaryText, SecondaryText, TertiaryText, QuaternaryText As String
+    Public Url, VideoLink, TertiaryText, QuaternaryText As String
     Public FirstLength, SecondLength As Long
     Public IsFlagged As Boolean
     Public NoteText, AltNoteText As String
@@ -11,7 +11,7 @@ Public NotInheritable Class DataRecord
     Public CodeText As String
     Public TickStamp As Long
     Public Timestamp As Date
-    Public FlagOne, FlagTwo, FlagThree, FlagFour, FlagFive As Boolean
+    Public Started, Finished, FlagThree, FlagFour, FlagFive As Boolean
     Public TitleText As String
     Public Ordinal As Integer
     Public SubtitleText As String

@@ -131,7 +131,7 @@ Public Class MainForm
 
     Private Sub AddDownload(ByVal url As String)
         Dim record As New DataRecord
-        record.PrimaryText = url
+        record.Url = url
         If DownloadHelpers.Entries Is Nothing Then
             ReDim DownloadHelpers.Entries(0)
         Else
@@ -143,18 +143,17 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Starts waiting downloads while fewer than MaxDownloads run. FlagOne marks a started download,
-    ''' FlagTwo an ended one.
+    ''' Starts waiting downloads while fewer than MaxDownloads run.
     ''' </summary>
     Private Sub StartWaiting()
         Dim running As Integer = 0
         For Each record As DataRecord In DownloadHelpers.Entries
-            If record.FlagOne And Not record.FlagTwo Then running += 1
+            If record.Started And Not record.Finished Then running += 1
         Next
         For Each record As DataRecord In DownloadHelpers.Entries
             If running >= DownloadHelpers.MaxDownloads Then Exit For
-            If Not record.FlagOne Then
-                record.FlagOne = True
+            If Not record.Started Then
+                record.Started = True
                 running += 1
                 DownloadList.Items(record.Ordinal).SubItems(2).Text = "Searching"
                 Dim worker As New Threading.Thread(AddressOf Download)
@@ -171,11 +170,11 @@ Public Class MainForm
     Private Sub Download(ByVal state As Object)
         Dim record As DataRecord = CType(state, DataRecord)
         Dim link As String = String.Empty, title As String = String.Empty
-        If Not ScriptLoader.GetDownloadLink(record.PrimaryText, link, title) Then
+        If Not ScriptLoader.GetDownloadLink(record.Url, link, title) Then
             BeginInvoke(New MethodInvoker(Sub() Finish(record, False)))
             Exit Sub
         End If
-        record.SecondaryText = link
+        record.VideoLink = link
         record.TitleText = title
         If IniWriter.ReadValue("reg_append", "ShowInfo", String.Empty) = "1" Then
             BeginInvoke(New MethodInvoker(Sub() ShowVideoInfo(record)))
@@ -215,21 +214,21 @@ Public Class MainForm
     ''' Ends a download; a failed one goes into FailedUrls, which LogError lists.
     ''' </summary>
     Private Sub Finish(ByVal record As DataRecord, ByVal completed As Boolean)
-        record.FlagTwo = True
+        record.Finished = True
         If completed Then
             DownloadList.Items(record.Ordinal).SubItems(2).Text = "Done"
         Else
             DownloadList.Items(record.Ordinal).SubItems(2).Text = "Failed"
             ReDim Preserve DownloadHelpers.FailedUrls(DownloadHelpers.FailedUrls.Length)
-            DownloadHelpers.FailedUrls(DownloadHelpers.FailedUrls.Length - 1) = record.PrimaryText
+            DownloadHelpers.FailedUrls(DownloadHelpers.FailedUrls.Length - 1) = record.Url
         End If
         StartWaiting()
     End Sub
 
     Private Sub ShowVideoInfo(ByVal record As DataRecord)
         Dim info As New infoURL
-        info.UrlTextBox.Text = record.PrimaryText
-        info.VideoTextBox.Text = record.SecondaryText
+        info.UrlTextBox.Text = record.Url
+        info.VideoTextBox.Text = record.VideoLink
         info.Show(Me)
     End Sub
 
