@@ -24,7 +24,7 @@ Public Class MainFormTests
         Using window As MainForm = ShowMainForm()
             window.ComboContainer.Text = ".WMV"
             Assert.Equal(".WMV", AppSettings.CONTAINER)
-            Assert.Equal(UiStrings.wmv_normal, AppSettings.AUDIO_ANALOG)
+            Assert.Equal(UiStrings.wmv_normal, AppSettings.VCODEC)
             Assert.Equal("16:9", AppSettings.ASPECT)
         End Using
     End Sub

@@ -16,7 +16,7 @@ Module AppSettings
     ''' </summary>
     Public CONTAINER As String = ".MP4"
     Public QUALITY As Integer
-    Public AUDIO_ANALOG, ACODEC, SIZE, ASPECT, FPS, sample_rate, CHANNEL, ABITRATE As String
+    Public VCODEC, ACODEC, SIZE, ASPECT, FPS, sample_rate, CHANNEL, ABITRATE As String
     Public AD_CODEC As String = "-i [URL] -c copy [OUTPUT_FILE]", ADVANCED_FORMAT As String = "mp4"
 
     ''' <summary>
@@ -46,7 +46,7 @@ Module AppSettings
     ''' settings.vb, the rest items of the FORMAT_* lists, and quality lies within 160 to 15000.
     ''' </summary>
     Private Sub SetChoices(ByVal videoCodec As String, ByVal audioCodec As String, ByVal videoBitrate As Integer, ByVal frameSize As String, ByVal frameAspect As String, ByVal frameRate As String, ByVal audioRate As String, ByVal audioChannels As String, ByVal audioBitrate As String)
-        AUDIO_ANALOG = videoCodec
+        VCODEC = videoCodec
         ACODEC = audioCodec
         QUALITY = videoBitrate
         SIZE = frameSize

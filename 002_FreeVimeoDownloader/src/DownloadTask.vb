@@ -18,9 +18,9 @@ Public NotInheritable Class DownloadTask
     Dim converterProcess As New System.Diagnostics.Process
 
     Dim isBusy As Boolean = False
-    Dim stepIndex As Integer
+    Dim secondsDone As Integer
 
-    Public StatusText As String = "\FFmpeg\ffmpeg.exe"
+    Public ConverterPath As String = "\FFmpeg\ffmpeg.exe"
 
     Delegate Sub CompletedHandler()
     ''' <summary>
@@ -41,7 +41,7 @@ Public NotInheritable Class DownloadTask
         completedCallback = completed
         progressCallback = progress
         failedCallback = failed
-        converterProcess.StartInfo = New ProcessStartInfo(Application.StartupPath & StatusText, ConverterArguments())
+        converterProcess.StartInfo = New ProcessStartInfo(Application.StartupPath & ConverterPath, ConverterArguments())
         converterProcess.StartInfo.UseShellExecute = False
         converterProcess.StartInfo.CreateNoWindow = True
         converterProcess.StartInfo.RedirectStandardInput = True
@@ -80,8 +80,8 @@ Public NotInheritable Class DownloadTask
                 If found.Success Then BytesReceived = CLng(found.Groups(1).Value) * 1024
                 found = Text.RegularExpressions.Regex.Match(line, "time=(\d+):(\d+):(\d+)")
                 If found.Success Then
-                    stepIndex = Seconds(found)
-                    progressCallback(stepIndex, duration, BytesReceived)
+                    secondsDone = Seconds(found)
+                    progressCallback(secondsDone, duration, BytesReceived)
                 End If
                 line = converterProcess.StandardError.ReadLine()
             Loop

@@ -51,7 +51,7 @@ Public Class MainForm
         If setDefaults IsNot Nothing Then setDefaults.Invoke(Nothing, Nothing)
 
         Dim file As String = AppSettings.CONTAINER + UiStrings.formatfile
-        AppSettings.AUDIO_ANALOG = IniWriter.getSetIni(file, UiStrings.inibitrate, AppSettings.AUDIO_ANALOG)
+        AppSettings.VCODEC = IniWriter.getSetIni(file, UiStrings.inibitrate, AppSettings.VCODEC)
         AppSettings.SIZE = IniWriter.getSetIni(file, UiStrings.inisize, AppSettings.SIZE)
         AppSettings.ASPECT = IniWriter.getSetIni(file, UiStrings.iniaspect, AppSettings.ASPECT)
         AppSettings.FPS = IniWriter.getSetIni(file, UiStrings.inifps, AppSettings.FPS)

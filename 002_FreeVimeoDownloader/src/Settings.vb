@@ -193,7 +193,7 @@ Public Class settings
         BitrateTrackBar.Value = CInt(AppSettings.QUALITY)
         BitrateValueLabel.Text = AppSettings.QUALITY.ToString + "%"
 
-        VCodecCombo.Text = AppSettings.AUDIO_ANALOG
+        VCodecCombo.Text = AppSettings.VCODEC
         AudioCodecCombo.Text = AppSettings.ACODEC
         SizeCombo.Text = AppSettings.SIZE
         AspectCombo.Text = AppSettings.ASPECT
