@@ -36,23 +36,23 @@ Partial Class settings
         Me.FpsCombo = New System.Windows.Forms.ComboBox
         Me.FpsLabel = New System.Windows.Forms.Label
         Me.AspectCombo = New System.Windows.Forms.ComboBox
-        Me.SizeLabel = New System.Windows.Forms.Label
+        Me.AspectLabel = New System.Windows.Forms.Label
         Me.SizeCombo = New System.Windows.Forms.ComboBox
-        Me.FileNameLabel = New System.Windows.Forms.Label
+        Me.SizeLabel = New System.Windows.Forms.Label
         Me.VCodecCombo = New System.Windows.Forms.ComboBox
-        Me.UrlLabel = New System.Windows.Forms.Label
-        Me.ChannelLabel = New System.Windows.Forms.Label
+        Me.VCodecLabel = New System.Windows.Forms.Label
+        Me.ABitrateLabel = New System.Windows.Forms.Label
         Me.ChannelCombo = New System.Windows.Forms.ComboBox
-        Me.FrequencyLabel = New System.Windows.Forms.Label
+        Me.ChannelLabel = New System.Windows.Forms.Label
         Me.FrequencyCombo = New System.Windows.Forms.ComboBox
-        Me.AudioCodecLabel = New System.Windows.Forms.Label
+        Me.FrequencyLabel = New System.Windows.Forms.Label
         Me.AudioCodecCombo = New System.Windows.Forms.ComboBox
-        Me.BitrateLabel = New System.Windows.Forms.Label
+        Me.AudioCodecLabel = New System.Windows.Forms.Label
         Me.AdvancedTabPage = New System.Windows.Forms.TabPage
-        Me.UrlTextBox = New System.Windows.Forms.TextBox
+        Me.AdvancedFormatTextBox = New System.Windows.Forms.TextBox
         Me.NoticeLabel = New System.Windows.Forms.Label
-        Me.NotesTextBox = New System.Windows.Forms.TextBox
-        Me.UseDefaultCheckBox = New System.Windows.Forms.CheckBox
+        Me.AdvancedCodecTextBox = New System.Windows.Forms.TextBox
+        Me.AdvancedCheckBox = New System.Windows.Forms.CheckBox
         Me.MainTabControl.SuspendLayout()
         Me.GeneralTabPage.SuspendLayout()
         Me.VideoPanel.SuspendLayout()
@@ -101,13 +101,13 @@ Partial Class settings
         '
         Me.GeneralTabPage.Controls.Add(Me.ABitrateCombo)
         Me.GeneralTabPage.Controls.Add(Me.VideoPanel)
-        Me.GeneralTabPage.Controls.Add(Me.ChannelLabel)
+        Me.GeneralTabPage.Controls.Add(Me.ABitrateLabel)
         Me.GeneralTabPage.Controls.Add(Me.ChannelCombo)
-        Me.GeneralTabPage.Controls.Add(Me.FrequencyLabel)
+        Me.GeneralTabPage.Controls.Add(Me.ChannelLabel)
         Me.GeneralTabPage.Controls.Add(Me.FrequencyCombo)
-        Me.GeneralTabPage.Controls.Add(Me.AudioCodecLabel)
+        Me.GeneralTabPage.Controls.Add(Me.FrequencyLabel)
         Me.GeneralTabPage.Controls.Add(Me.AudioCodecCombo)
-        Me.GeneralTabPage.Controls.Add(Me.BitrateLabel)
+        Me.GeneralTabPage.Controls.Add(Me.AudioCodecLabel)
         Me.GeneralTabPage.Location = New System.Drawing.Point(4, 22)
         Me.GeneralTabPage.Name = "GeneralTabPage"
         Me.GeneralTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -133,11 +133,11 @@ Partial Class settings
         Me.VideoPanel.Controls.Add(Me.FpsCombo)
         Me.VideoPanel.Controls.Add(Me.FpsLabel)
         Me.VideoPanel.Controls.Add(Me.AspectCombo)
-        Me.VideoPanel.Controls.Add(Me.SizeLabel)
+        Me.VideoPanel.Controls.Add(Me.AspectLabel)
         Me.VideoPanel.Controls.Add(Me.SizeCombo)
-        Me.VideoPanel.Controls.Add(Me.FileNameLabel)
+        Me.VideoPanel.Controls.Add(Me.SizeLabel)
         Me.VideoPanel.Controls.Add(Me.VCodecCombo)
-        Me.VideoPanel.Controls.Add(Me.UrlLabel)
+        Me.VideoPanel.Controls.Add(Me.VCodecLabel)
         Me.VideoPanel.Location = New System.Drawing.Point(0, -4)
         Me.VideoPanel.Name = "VideoPanel"
         Me.VideoPanel.Size = New System.Drawing.Size(314, 161)
@@ -199,13 +199,13 @@ Partial Class settings
         Me.AspectCombo.Size = New System.Drawing.Size(170, 21)
         Me.AspectCombo.TabIndex = 48
         '
-        'SizeLabel
+        'AspectLabel
         '
-        Me.SizeLabel.Location = New System.Drawing.Point(16, 73)
-        Me.SizeLabel.Name = "SizeLabel"
-        Me.SizeLabel.Size = New System.Drawing.Size(71, 18)
-        Me.SizeLabel.TabIndex = 47
-        Me.SizeLabel.Text = "Aspect"
+        Me.AspectLabel.Location = New System.Drawing.Point(16, 73)
+        Me.AspectLabel.Name = "AspectLabel"
+        Me.AspectLabel.Size = New System.Drawing.Size(71, 18)
+        Me.AspectLabel.TabIndex = 47
+        Me.AspectLabel.Text = "Aspect"
         '
         'SizeCombo
         '
@@ -216,13 +216,13 @@ Partial Class settings
         Me.SizeCombo.Size = New System.Drawing.Size(170, 21)
         Me.SizeCombo.TabIndex = 46
         '
-        'FileNameLabel
+        'SizeLabel
         '
-        Me.FileNameLabel.Location = New System.Drawing.Point(16, 46)
-        Me.FileNameLabel.Name = "FileNameLabel"
-        Me.FileNameLabel.Size = New System.Drawing.Size(71, 18)
-        Me.FileNameLabel.TabIndex = 45
-        Me.FileNameLabel.Text = "Size"
+        Me.SizeLabel.Location = New System.Drawing.Point(16, 46)
+        Me.SizeLabel.Name = "SizeLabel"
+        Me.SizeLabel.Size = New System.Drawing.Size(71, 18)
+        Me.SizeLabel.TabIndex = 45
+        Me.SizeLabel.Text = "Size"
         '
         'VCodecCombo
         '
@@ -233,21 +233,21 @@ Partial Class settings
         Me.VCodecCombo.Size = New System.Drawing.Size(170, 21)
         Me.VCodecCombo.TabIndex = 44
         '
-        'UrlLabel
+        'VCodecLabel
         '
-        Me.UrlLabel.Location = New System.Drawing.Point(16, 19)
-        Me.UrlLabel.Name = "UrlLabel"
-        Me.UrlLabel.Size = New System.Drawing.Size(71, 13)
-        Me.UrlLabel.TabIndex = 43
-        Me.UrlLabel.Text = "Video Codec"
+        Me.VCodecLabel.Location = New System.Drawing.Point(16, 19)
+        Me.VCodecLabel.Name = "VCodecLabel"
+        Me.VCodecLabel.Size = New System.Drawing.Size(71, 13)
+        Me.VCodecLabel.TabIndex = 43
+        Me.VCodecLabel.Text = "Video Codec"
         '
-        'ChannelLabel
+        'ABitrateLabel
         '
-        Me.ChannelLabel.Location = New System.Drawing.Point(16, 254)
-        Me.ChannelLabel.Name = "ChannelLabel"
-        Me.ChannelLabel.Size = New System.Drawing.Size(71, 13)
-        Me.ChannelLabel.TabIndex = 39
-        Me.ChannelLabel.Text = "Audio Bitrate"
+        Me.ABitrateLabel.Location = New System.Drawing.Point(16, 254)
+        Me.ABitrateLabel.Name = "ABitrateLabel"
+        Me.ABitrateLabel.Size = New System.Drawing.Size(71, 13)
+        Me.ABitrateLabel.TabIndex = 39
+        Me.ABitrateLabel.Text = "Audio Bitrate"
         '
         'ChannelCombo
         '
@@ -258,13 +258,13 @@ Partial Class settings
         Me.ChannelCombo.Size = New System.Drawing.Size(170, 21)
         Me.ChannelCombo.TabIndex = 38
         '
-        'FrequencyLabel
+        'ChannelLabel
         '
-        Me.FrequencyLabel.Location = New System.Drawing.Point(16, 224)
-        Me.FrequencyLabel.Name = "FrequencyLabel"
-        Me.FrequencyLabel.Size = New System.Drawing.Size(71, 18)
-        Me.FrequencyLabel.TabIndex = 37
-        Me.FrequencyLabel.Text = "Audio Channel"
+        Me.ChannelLabel.Location = New System.Drawing.Point(16, 224)
+        Me.ChannelLabel.Name = "ChannelLabel"
+        Me.ChannelLabel.Size = New System.Drawing.Size(71, 18)
+        Me.ChannelLabel.TabIndex = 37
+        Me.ChannelLabel.Text = "Audio Channel"
         '
         'FrequencyCombo
         '
@@ -275,13 +275,13 @@ Partial Class settings
         Me.FrequencyCombo.Size = New System.Drawing.Size(170, 21)
         Me.FrequencyCombo.TabIndex = 36
         '
-        'AudioCodecLabel
+        'FrequencyLabel
         '
-        Me.AudioCodecLabel.Location = New System.Drawing.Point(16, 197)
-        Me.AudioCodecLabel.Name = "AudioCodecLabel"
-        Me.AudioCodecLabel.Size = New System.Drawing.Size(71, 18)
-        Me.AudioCodecLabel.TabIndex = 35
-        Me.AudioCodecLabel.Text = "Audio Rate"
+        Me.FrequencyLabel.Location = New System.Drawing.Point(16, 197)
+        Me.FrequencyLabel.Name = "FrequencyLabel"
+        Me.FrequencyLabel.Size = New System.Drawing.Size(71, 18)
+        Me.FrequencyLabel.TabIndex = 35
+        Me.FrequencyLabel.Text = "Audio Rate"
         '
         'AudioCodecCombo
         '
@@ -292,20 +292,20 @@ Partial Class settings
         Me.AudioCodecCombo.Size = New System.Drawing.Size(170, 21)
         Me.AudioCodecCombo.TabIndex = 34
         '
-        'BitrateLabel
+        'AudioCodecLabel
         '
-        Me.BitrateLabel.Location = New System.Drawing.Point(16, 170)
-        Me.BitrateLabel.Name = "BitrateLabel"
-        Me.BitrateLabel.Size = New System.Drawing.Size(71, 13)
-        Me.BitrateLabel.TabIndex = 33
-        Me.BitrateLabel.Text = "Audio Codec"
+        Me.AudioCodecLabel.Location = New System.Drawing.Point(16, 170)
+        Me.AudioCodecLabel.Name = "AudioCodecLabel"
+        Me.AudioCodecLabel.Size = New System.Drawing.Size(71, 13)
+        Me.AudioCodecLabel.TabIndex = 33
+        Me.AudioCodecLabel.Text = "Audio Codec"
         '
         'AdvancedTabPage
         '
-        Me.AdvancedTabPage.Controls.Add(Me.UrlTextBox)
+        Me.AdvancedTabPage.Controls.Add(Me.AdvancedFormatTextBox)
         Me.AdvancedTabPage.Controls.Add(Me.NoticeLabel)
-        Me.AdvancedTabPage.Controls.Add(Me.NotesTextBox)
-        Me.AdvancedTabPage.Controls.Add(Me.UseDefaultCheckBox)
+        Me.AdvancedTabPage.Controls.Add(Me.AdvancedCodecTextBox)
+        Me.AdvancedTabPage.Controls.Add(Me.AdvancedCheckBox)
         Me.AdvancedTabPage.Location = New System.Drawing.Point(4, 22)
         Me.AdvancedTabPage.Name = "AdvancedTabPage"
         Me.AdvancedTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -314,13 +314,13 @@ Partial Class settings
         Me.AdvancedTabPage.Text = "Advanced"
         Me.AdvancedTabPage.UseVisualStyleBackColor = True
         '
-        'UrlTextBox
+        'AdvancedFormatTextBox
         '
-        Me.UrlTextBox.Location = New System.Drawing.Point(261, 12)
-        Me.UrlTextBox.Name = "UrlTextBox"
-        Me.UrlTextBox.Size = New System.Drawing.Size(40, 20)
-        Me.UrlTextBox.TabIndex = 3
-        Me.UrlTextBox.Text = "mp4"
+        Me.AdvancedFormatTextBox.Location = New System.Drawing.Point(261, 12)
+        Me.AdvancedFormatTextBox.Name = "AdvancedFormatTextBox"
+        Me.AdvancedFormatTextBox.Size = New System.Drawing.Size(40, 20)
+        Me.AdvancedFormatTextBox.TabIndex = 3
+        Me.AdvancedFormatTextBox.Text = "mp4"
         '
         'NoticeLabel
         '
@@ -330,24 +330,24 @@ Partial Class settings
         Me.NoticeLabel.TabIndex = 2
         Me.NoticeLabel.Text = "Advanced file type:"
         '
-        'NotesTextBox
+        'AdvancedCodecTextBox
         '
-        Me.NotesTextBox.Location = New System.Drawing.Point(13, 39)
-        Me.NotesTextBox.Multiline = True
-        Me.NotesTextBox.Name = "NotesTextBox"
-        Me.NotesTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.NotesTextBox.Size = New System.Drawing.Size(289, 247)
-        Me.NotesTextBox.TabIndex = 1
-        Me.NotesTextBox.Text = "-i [URL] -c copy [OUTPUT_FILE]"
+        Me.AdvancedCodecTextBox.Location = New System.Drawing.Point(13, 39)
+        Me.AdvancedCodecTextBox.Multiline = True
+        Me.AdvancedCodecTextBox.Name = "AdvancedCodecTextBox"
+        Me.AdvancedCodecTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.AdvancedCodecTextBox.Size = New System.Drawing.Size(289, 247)
+        Me.AdvancedCodecTextBox.TabIndex = 1
+        Me.AdvancedCodecTextBox.Text = "-i [URL] -c copy [OUTPUT_FILE]"
         '
-        'UseDefaultCheckBox
+        'AdvancedCheckBox
         '
-        Me.UseDefaultCheckBox.Location = New System.Drawing.Point(12, 14)
-        Me.UseDefaultCheckBox.Name = "UseDefaultCheckBox"
-        Me.UseDefaultCheckBox.Size = New System.Drawing.Size(136, 19)
-        Me.UseDefaultCheckBox.TabIndex = 0
-        Me.UseDefaultCheckBox.Text = "Enable advanced mode"
-        Me.UseDefaultCheckBox.UseVisualStyleBackColor = True
+        Me.AdvancedCheckBox.Location = New System.Drawing.Point(12, 14)
+        Me.AdvancedCheckBox.Name = "AdvancedCheckBox"
+        Me.AdvancedCheckBox.Size = New System.Drawing.Size(136, 19)
+        Me.AdvancedCheckBox.TabIndex = 0
+        Me.AdvancedCheckBox.Text = "Enable advanced mode"
+        Me.AdvancedCheckBox.UseVisualStyleBackColor = True
         '
         'settings
         '
@@ -381,16 +381,16 @@ Partial Class settings
     Friend WithEvents DefaultsButton As System.Windows.Forms.Button
     Friend WithEvents MainTabControl As System.Windows.Forms.TabControl
     Friend WithEvents GeneralTabPage As System.Windows.Forms.TabPage
-    Friend WithEvents ChannelLabel As System.Windows.Forms.Label
+    Friend WithEvents ABitrateLabel As System.Windows.Forms.Label
     Friend WithEvents ChannelCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents FrequencyLabel As System.Windows.Forms.Label
+    Friend WithEvents ChannelLabel As System.Windows.Forms.Label
     Friend WithEvents FrequencyCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents AudioCodecLabel As System.Windows.Forms.Label
+    Friend WithEvents FrequencyLabel As System.Windows.Forms.Label
     Friend WithEvents AudioCodecCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents BitrateLabel As System.Windows.Forms.Label
+    Friend WithEvents AudioCodecLabel As System.Windows.Forms.Label
     Friend WithEvents AdvancedTabPage As System.Windows.Forms.TabPage
-    Friend WithEvents NotesTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents UseDefaultCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents AdvancedCodecTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AdvancedCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents VideoPanel As System.Windows.Forms.Panel
     Friend WithEvents BitrateValueLabel As System.Windows.Forms.Label
     Friend WithEvents BitrateTrackBar As System.Windows.Forms.TrackBar
@@ -398,12 +398,12 @@ Partial Class settings
     Friend WithEvents FpsCombo As System.Windows.Forms.ComboBox
     Friend WithEvents FpsLabel As System.Windows.Forms.Label
     Friend WithEvents AspectCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents SizeLabel As System.Windows.Forms.Label
+    Friend WithEvents AspectLabel As System.Windows.Forms.Label
     Friend WithEvents SizeCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents FileNameLabel As System.Windows.Forms.Label
+    Friend WithEvents SizeLabel As System.Windows.Forms.Label
     Friend WithEvents VCodecCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents UrlLabel As System.Windows.Forms.Label
-    Friend WithEvents UrlTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents VCodecLabel As System.Windows.Forms.Label
+    Friend WithEvents AdvancedFormatTextBox As System.Windows.Forms.TextBox
     Friend WithEvents NoticeLabel As System.Windows.Forms.Label
     Friend WithEvents ABitrateCombo As System.Windows.Forms.ComboBox
 End Class

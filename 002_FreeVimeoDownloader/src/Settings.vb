@@ -19,15 +19,15 @@ Public Class settings
 
         Me.MainTabControl.TabPages.Item(0).Text = UiStrings.tab_simple
 
-        UrlLabel.Text = UiStrings.tab_video
-        FileNameLabel.Text = UiStrings.tab_size
-        SizeLabel.Text = UiStrings.tab_aspect
+        VCodecLabel.Text = UiStrings.tab_video
+        SizeLabel.Text = UiStrings.tab_size
+        AspectLabel.Text = UiStrings.tab_aspect
         FpsLabel.Text = UiStrings.tab_fps
         SliderLabel.Text = UiStrings.tab_bitrate
-        BitrateLabel.Text = UiStrings.tab_audio_codec
-        AudioCodecLabel.Text = UiStrings.tab_audio_rate
-        FrequencyLabel.Text = UiStrings.tab_audio_channel
-        ChannelLabel.Text = UiStrings.tab_audio_bitrate
+        AudioCodecLabel.Text = UiStrings.tab_audio_codec
+        FrequencyLabel.Text = UiStrings.tab_audio_rate
+        ChannelLabel.Text = UiStrings.tab_audio_channel
+        ABitrateLabel.Text = UiStrings.tab_audio_bitrate
 
         CancelButton.Text = UiStrings.close
 
@@ -36,7 +36,7 @@ Public Class settings
         OkButton.Text = UiStrings.tab_save
 
         Me.MainTabControl.TabPages.Item(1).Text = UiStrings.tab_advanced
-        UseDefaultCheckBox.Text = UiStrings.tab_advanced_enable
+        AdvancedCheckBox.Text = UiStrings.tab_advanced_enable
         NoticeLabel.Text = UiStrings.advanced_file
 
         ' Clearing first keeps items from doubling if Load runs again on this instance.
@@ -80,7 +80,7 @@ Public Class settings
         VCodecCombo.Items.Clear()
         AudioCodecCombo.Items.Clear()
 
-        UseDefaultCheckBox.Checked = False
+        AdvancedCheckBox.Checked = False
 
         VideoPanel.Visible = True
 
@@ -165,7 +165,7 @@ Public Class settings
 
             Case UiStrings.advanced_key
                 MainTabControl.SelectedTab = AdvancedTabPage
-                UseDefaultCheckBox.Checked = True
+                AdvancedCheckBox.Checked = True
             Case ".MPEG"
                 ' The video controls are hidden for this format and the one below, leaving only
                 ' the audio choices.
@@ -178,8 +178,8 @@ Public Class settings
 
         ' The advanced fields are loaded for every container, so the Advanced tab always shows the
         ' stored values.
-        NotesTextBox.Text = AppSettings.AD_CODEC
-        UrlTextBox.Text = AppSettings.ADVANCED_FORMAT
+        AdvancedCodecTextBox.Text = AppSettings.AD_CODEC
+        AdvancedFormatTextBox.Text = AppSettings.ADVANCED_FORMAT
 
         ' This must run after the lists are filled, because DropDownList combos can only show a
         ' value that is among their items.
@@ -285,7 +285,7 @@ Public Class settings
 
         ' CONTAINER changes only after the per-format writes, so those went to the file of the
         ' container that was active before.
-        If UseDefaultCheckBox.Checked = True Then
+        If AdvancedCheckBox.Checked = True Then
 
             AppSettings.CONTAINER = UiStrings.advanced_container
             MainForm.ComboContainer.Text = UiStrings.advanced_container
@@ -297,11 +297,11 @@ Public Class settings
 
         ' AppSettings is updated along with the INI, so the new values are in memory before
         ' retrieveFormat runs.
-        AppSettings.AD_CODEC = NotesTextBox.Text
-        AppSettings.ADVANCED_FORMAT = UrlTextBox.Text
+        AppSettings.AD_CODEC = AdvancedCodecTextBox.Text
+        AppSettings.ADVANCED_FORMAT = AdvancedFormatTextBox.Text
 
-        IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_format, UrlTextBox.Text)
-        IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_force, NotesTextBox.Text)
+        IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_format, AdvancedFormatTextBox.Text)
+        IniWriter.setSetIni(UiStrings.settings_ini, UiStrings.advanced_force, AdvancedCodecTextBox.Text)
 
         MainForm.retrieveFormat()
 
