@@ -18,7 +18,7 @@ Public Class About
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim errorCode As Long = IniWriter.ShellExecute(LinkLabel2.Text, "", "")
+        IniWriter.ShellExecute(LinkLabel2.Text, "", "")
 
     End Sub
 

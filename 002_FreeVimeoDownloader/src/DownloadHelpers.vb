@@ -71,9 +71,9 @@ Module DownloadHelpers
                     retVal = retVal & s.Substring(i, 1)
                 End If
             Next
-            Return (retVal)
+            Return retVal
         Catch ex As Exception
-            Return (s)
+            Return s
         End Try
     End Function
 
@@ -136,14 +136,14 @@ Module DownloadHelpers
 
                     InternetReadFile(hSession, sData.Value, 1024, iReadSize)
 
-                    allContent = allContent & Strings.Left((sData.Value), iReadSize)
+                    allContent = allContent & Strings.Left(sData.Value, iReadSize)
 
                 Loop
 
                 InternetCloseHandle(hSession)
                 InternetCloseHandle(hINet)
 
-                Return (allContent)
+                Return allContent
 
             End If
 

@@ -1,7 +1,7 @@
 Public Class ManualURL
 
     Dim thdFreeVimeoDownloaderStarter As Threading.Thread
-    Dim FreeVimeoDownloaNo1 As MainForm
+    Dim mainWindow As MainForm
 
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         ' Cancel stores a one-element array whose only entry is Nothing, not an empty array, so

@@ -1,7 +1,7 @@
 Public Class NewVersion
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim s As Long = IniWriter.OpenProgram("http://www.vendor.example/temp.php?s=13", String.Empty, String.Empty)
+        IniWriter.OpenProgram("http://www.vendor.example/temp.php?s=13", String.Empty, String.Empty)
         MyBase.DialogResult = System.Windows.Forms.DialogResult.OK
         ' Ends the whole program, not only this dialog, once the vendor page has been launched.
         Application.Exit()

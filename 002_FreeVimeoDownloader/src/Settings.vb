@@ -189,8 +189,8 @@ Public Class settings
 
     Private Sub SetSetting()
         ' TrackBar.Value throws if QUALITY is outside Minimum..Maximum (160..15000 in the
-        ' designer). CInt rounds a fractional value.
-        BitrateTrackBar.Value = CInt(AppSettings.QUALITY)
+        ' designer).
+        BitrateTrackBar.Value = AppSettings.QUALITY
         BitrateValueLabel.Text = AppSettings.QUALITY.ToString + "%"
 
         VCodecCombo.Text = AppSettings.VCODEC
@@ -200,7 +200,7 @@ Public Class settings
         FpsCombo.Text = AppSettings.FPS
         FrequencyCombo.Text = AppSettings.sample_rate
         ChannelCombo.Text = AppSettings.CHANNEL
-        ABitrateCombo.Text = AppSettings.ABITRATE.ToString
+        ABitrateCombo.Text = AppSettings.ABITRATE
 
     End Sub
 

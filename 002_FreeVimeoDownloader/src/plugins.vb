@@ -18,7 +18,6 @@ Public Class plugins
     Sub LoadInfo(ByVal plugins As String, ByRef author As String, ByRef version As String)
         Dim sr As StreamReader = File.OpenText(plugins)
         Dim sCurrentLine As String
-        Dim nLine As Integer = 0
         While sr.EndOfStream = False
             sCurrentLine = sr.ReadLine
             ' Tags match only at the very start of a line and ignore case. If a tag appears on
@@ -26,7 +25,6 @@ Public Class plugins
             ' was.
             If Mid(sCurrentLine, 1, 8).ToLower = "[author]" Then author = Replace(sCurrentLine, "[author]", String.Empty)
             If Mid(sCurrentLine, 1, 9).ToLower = "[version]" Then version = Replace(sCurrentLine, "[version]", String.Empty)
-            nLine += 1
         End While
         sr.Close()
     End Sub
@@ -88,10 +86,10 @@ Public Class plugins
         If ListView1.SelectedItems Is Nothing Then Exit Sub
         ' MultiSelect is off, so index 0 is the only selected row.
         If ListView1.SelectedItems.Count = 0 Then Exit Sub
-        Dim l As Long = IniWriter.OpenInFolder(CStr(ListView1.SelectedItems(0).Tag), Application.StartupPath & "\plugin\", String.Empty)
+        IniWriter.OpenInFolder(CStr(ListView1.SelectedItems(0).Tag), Application.StartupPath & "\plugin\", String.Empty)
     End Sub
 
     Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
-        Dim l As Long = IniWriter.OpenInFolder(Application.StartupPath & "\plugin\", Application.StartupPath & "\plugin\", String.Empty)
+        IniWriter.OpenInFolder(Application.StartupPath & "\plugin\", Application.StartupPath & "\plugin\", String.Empty)
     End Sub
 End Class
